@@ -192,7 +192,7 @@ Public Class frmDownloader
                     If destFileInfo.Length > 0 And (task.destinationFilePath <> APPLICATION_PATH + "\Updater.exe.tmp") Then
                         System.IO.File.Delete(task.destinationFilePath.Replace(".tmp", ""))
                         System.IO.File.Move(task.destinationFilePath, task.destinationFilePath.Replace(".tmp", ""))
-                    Else
+                    ElseIf destFileInfo.Length = 0 Then
                         System.IO.File.Delete(task.destinationFilePath)
                     End If
                 Next

@@ -10,7 +10,7 @@ Public Class AboutForm
 
         With Me.LbInfos1
 
-            .Text &= Application.ProductName & " v " & App.Version & " (United Edition)" & Environment.NewLine & _
+            .Text &= Application.ProductName & " v " & applicationReference.Version & " (United Edition)" & Environment.NewLine & _
             FileVersionInfo.GetVersionInfo(Reflection.Assembly.GetExecutingAssembly.Location).LegalCopyright
 
             .Text &= Environment.NewLine & Environment.NewLine & "Thanks to :"
@@ -36,7 +36,7 @@ Public Class AboutForm
 
     Private Sub CmdViewReadMe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdViewReadMe.Click
 
-        If File.Exists(App.Location & "\ReadMe.txt") Then
+        If File.Exists(applicationReference.Location & "\ReadMe.txt") Then
 
             Try
 
@@ -44,7 +44,7 @@ Public Class AboutForm
 
                 ' The file is opened through its shell association, so a missing association ends
                 ' up in the Catch below.
-                myProcess.StartInfo.FileName = App.Location & "\ReadMe.txt"
+                myProcess.StartInfo.FileName = applicationReference.Location & "\ReadMe.txt"
                 myProcess.Start()
                 ' Close only frees this Process object; the viewer opened for the file stays open.
                 myProcess.Close()
@@ -71,7 +71,7 @@ Public Class AboutForm
 
             ' And evaluates both sides, so getVersion runs even when ToDate is true. The version
             ' test compares strings character by character, not as numbers.
-            If Not EasyUpdate.ToDate("ServerMania") And CStr(EasyUpdate.getVersion("ServerMania")) > App.Version Then
+            If Not EasyUpdate.ToDate("ServerMania") And CStr(EasyUpdate.getVersion("ServerMania")) > applicationReference.Version Then
 
                 If MessageBox.Show("New version " & EasyUpdate.getVersion("ServerMania").ToString & " is available !" & Environment.NewLine & Environment.NewLine & "Dowload new version now ?", "Update available", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
 

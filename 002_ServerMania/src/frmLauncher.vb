@@ -17,7 +17,7 @@ Partial Public Class frmLauncher
 
     Private Sub frmLauncher_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        AppReference()
+        InitGlobalVars()
         Me.BackgroundImage = My.Resources.back_2
 
         Dim tp As TabPage
@@ -25,13 +25,13 @@ Partial Public Class frmLauncher
             tp.BackgroundImage = My.Resources.back
         Next
 
-        Me.Text = System.Windows.Forms.Application.ProductName & " v" & App.Version & " (UE)"
+        Me.Text = System.Windows.Forms.Application.ProductName & " v" & applicationReference.Version & " (UE)"
         Me.Icon = My.Resources.TM_logo_red
 
         ' On first run, the default list is written from the embedded resource so later reads find
         ' a file.
-        If Not File.Exists(App.Location & "\ServerList.xml") Then
-            File.WriteAllBytes(App.Location & "\ServerList.xml", My.Resources.ServerList)
+        If Not File.Exists(applicationReference.Location & "\ServerList.xml") Then
+            File.WriteAllBytes(applicationReference.Location & "\ServerList.xml", My.Resources.ServerList)
         End If
 
         'SET REGISTRY
@@ -40,14 +40,14 @@ Partial Public Class frmLauncher
             ' The registry write and the update check share one Try with an empty Catch, so a
             ' failed write under LocalMachine silently skips the update check too.
             regKey = Registry.LocalMachine.CreateSubKey("SOFTWARE\Meldavel\TmTools\ServerMania")
-            regKey.SetValue("version", App.Version)
+            regKey.SetValue("version", applicationReference.Version)
             regKey.Close()
             'CheckUpdate
             If IsConnected() Then
                 Dim up As New EasyUpdate()
                 ' An update is offered only when ToDate is False and the published version is
                 ' greater than the running one.
-                If up.ToDate("ServerMania") = False And up.getVersion("ServerMania") > App.Version Then
+                If up.ToDate("ServerMania") = False And up.getVersion("ServerMania") > applicationReference.Version Then
                     If MessageBox.Show("New version " & up.getVersion("ServerMania").ToString & " is available !" & vbNewLine & vbNewLine & "Dowload new version now ?", "Update available", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                         up.DownloadNewVersion("ServerMania")
                     End If
@@ -81,7 +81,7 @@ Partial Public Class frmLauncher
         ' The combo index is used directly as a ServerList index, so both must hold the same
         ' entries in the same order; entries with an empty Id are left out of the combo.
         Dim selId As String = ServerList(ComboServerList.SelectedIndex).Id
-        SelectedServer = New TMServer(selId, App.Location & "\ServerList.xml")
+        SelectedServer = New TMServer(selId, applicationReference.Location & "\ServerList.xml")
 
         ProgressBar.Style = ProgressBarStyle.Marquee
         CmdStart.Enabled = False
@@ -115,7 +115,7 @@ Partial Public Class frmLauncher
                 serv_ip = SelectedServer.RemoteUrl
             Else
                 ' Only the first address the host name resolves to is tried.
-                Dim tmpIp As String()
+                Dim tmpIp As ArrayList
                 tmpIp = GetIPaddresses(SelectedServer.RemoteUrl)
                 serv_ip = tmpIp(0).ToString
             End If
@@ -165,7 +165,7 @@ Partial Public Class frmLauncher
                     ' ShowDialog blocks, so the launcher stays hidden until the controller closes;
                     ' the status controls are reset afterwards.
                     Me.Hide()
-                    Dim frm As New ServerMania.frmController
+                    Dim frm As New FormController
                     frm.CurrentServer = SelectedServer
                     frm.ShowDialog()
                     frm.Dispose()
@@ -255,7 +255,7 @@ Partial Public Class frmLauncher
         If IsServerReady = True Then
             Timer_CheckServerReady.Stop()
             Me.Hide()
-            Dim frm As New ServerMania.frmController
+            Dim frm As New FormController
             frm.CurrentServer = SelectedServer
             frm.ShowDialog()
             Me.Show()
@@ -278,8 +278,8 @@ Partial Public Class frmLauncher
         Dim oServerList As TMServer
         Dim j As Integer = 0
         Try
-            If File.Exists(App.Location & "\ServerList.xml") Then
-                xmlDoc.Load(App.Location & "\ServerList.xml")
+            If File.Exists(applicationReference.Location & "\ServerList.xml") Then
+                xmlDoc.Load(applicationReference.Location & "\ServerList.xml")
                 Dim listItems As XmlNodeList = xmlDoc.GetElementsByTagName("server_list")
                 For Each listItem As XmlNode In listItems(0).ChildNodes
                     oServerList = New TMServer
@@ -367,7 +367,7 @@ Partial Public Class frmLauncher
 
         If ListViewServer.SelectedItems.Count > 0 Then
             ' Modify and Delete act on this reloaded copy, not on the ListView row.
-            SelectedServer = New TMServer(ListViewServer.SelectedItems(0).Tag, App.Location & "\ServerList.xml")
+            SelectedServer = New TMServer(ListViewServer.SelectedItems(0).Tag, applicationReference.Location & "\ServerList.xml")
         End If
 
     End Sub
@@ -403,7 +403,7 @@ Partial Public Class frmLauncher
 
     Private Sub CmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdAdd.Click
 
-        Dim frmST As New frmServerType
+        Dim frmST As New FormServerType
         Dim server As New TMServer
 
         If frmST.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -415,7 +415,7 @@ Partial Public Class frmLauncher
                     If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                         server = frm.LocalServer
                         server.Type = serverType
-                        server.XmlSource = App.Location & "\ServerList.xml"
+                        server.XmlSource = applicationReference.Location & "\ServerList.xml"
 
                         'Server ID after the last listed server
                         If ListViewServer.Items.Count > 0 Then
@@ -449,7 +449,7 @@ Partial Public Class frmLauncher
                     If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                         server = frm.RemoteServer
                         server.Type = serverType
-                        server.XmlSource = App.Location & "\ServerList.xml"
+                        server.XmlSource = applicationReference.Location & "\ServerList.xml"
 
                         If ListViewServer.Items.Count > 0 Then
                             server.Id = CInt(ListViewServer.Items(ListViewServer.Items.Count - 1).Tag) + 1

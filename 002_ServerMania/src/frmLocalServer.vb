@@ -19,7 +19,7 @@ Public Class frmLocalServer
 
         Me.Icon = My.Resources.TM_logo_red
 
-        Dim MyIcon As Icon = GetIcon(App.Location)
+        Dim MyIcon As Icon = GetIcon(applicationReference.Location)
 
         CmdServerLocationSearch.Image = MyIcon.ToBitmap()
         CmdServerMatchSettingsFileSearch.Image = MyIcon.ToBitmap()

@@ -37,7 +37,7 @@ Public Class frmRemoteServer
 
         Dim jetIcon As Icon
 
-        jetIcon = GetIcon(App.Location)
+        jetIcon = GetIcon(applicationReference.Location)
 
         CmdManiaLinkMsgFileSearch.Image = jetIcon.ToBitmap()
 

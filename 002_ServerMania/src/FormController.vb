@@ -1,0 +1,4 @@
+Public Class FormController
+    Inherits Form
+    Public Property CurrentServer() As TMServer
+End Class
