@@ -222,11 +222,12 @@ Public Class FormLauncher
                     ' First OpenFileDialog
                     If OpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                         ' Check new selected folder
-                        If OpenFileDialog.FileName.Contains(_serv.Location & "\UserData\Config") Then
+                        If OpenFileDialog.FileName.Replace("/", "\").Contains(_serv.Location.Replace("/", "\") & "\UserData\Config") Then
                             ' Copy cfg default file
                             File.Copy(OpenFileDialog.FileName, _serv.Location & "\UserData\Config\SM_serv_" & _serv.Id & ".cfg")
                             ' Init object value
                             _serv.CfgFile.FileName = OpenFileDialog.FileName
+                            _serv.CfgFile.Load()
                             _serv.Save()
                         Else
                             MessageBox.Show("Config File must be located in : " & _serv.Location & "\UserData\Config", "Invalid path", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -185,9 +185,9 @@ Public Class FormLocalServer
         OpenFileDialog.Multiselect = False
         If IO.Directory.Exists(LocalServer.Location) Then OpenFileDialog.InitialDirectory = LocalServer.Location
         If OpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-            If OpenFileDialog.FileName.Contains(LocalServer.Location & "\UserData\Maps") Then
-                LocalServer.MatchSettingsFile = OpenFileDialog.FileName
-                Me.TxtServerMatchSettingsFile.Text = LocalServer.MatchSettingsFile.Replace(LocalServer.Location, "")
+            If OpenFileDialog.FileName.Replace("/", "\").Contains(LocalServer.Location.Replace("/", "\") & "\UserData\Maps") Then
+                LocalServer.MatchSettingsFile = OpenFileDialog.FileName.Replace("/", "\")
+                Me.TxtServerMatchSettingsFile.Text = LocalServer.MatchSettingsFile.Replace(LocalServer.Location.Replace("/", "\"), "")
                 Me.CmdServerMatchSettingsFileOpen.Enabled = True
 
             Else
