@@ -35,6 +35,12 @@ Module Programs
         Next
     End Sub
 
+    ''' <summary>What the launcher does first, with the settings folder in a new folder.</summary>
+    Public Sub InitProgram()
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", NewFolder())
+        ServerMania.Module1.InitGlobalVars()
+    End Sub
+
     Public Function FreePort() As Integer
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
         probe.Start()

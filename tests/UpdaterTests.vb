@@ -36,6 +36,27 @@ Public Class UpdaterTests
             Assert.True(WaitFor(Function() IO.File.Exists(Path.Combine(home, ".config", "ServerMania", "ServerList.xml"))), "the manager did not start")
             Assert.True(WaitFor(Function() Not IO.File.Exists(Path.Combine(app, "Updater.exe.tmp"))))
             Assert.Equal("new updater", IO.File.ReadAllText(Path.Combine(app, "Updater.exe")))
+            Assert.True(WaitFor(Function() RunBash("xdotool search --name '^ServerMania v2.0.0.0$'") = 0), "no title with the version")
+        Finally
+            KillIn(app)
+            site.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheManagerOffersANewerMainVersionAndYesStartsTheUpdater()
+        Dim app As String = Install()
+        Dim siteDir As String = NewFolder()
+        WriteFiles(siteDir,
+            "ServerMania/update_maniaplanet.xml", "<versions><version><type>main</type><id>2.1.0</id></version><version><type>beta</type><id>2.0.0.0</id></version></versions>",
+            "ServerMania/update.xml", "<versions><version><type>main</type><id>2.1.0</id><files><file><url>http://downloads.example/Data.txt</url><name>Data.txt</name></file></files></version></versions>",
+            "Data.txt", "2.1.0")
+        Dim site As Process = Nothing
+        Dim port As Integer = StartSite(siteDir, site)
+        Try
+            StartMono(Path.Combine(app, "ServerMania.exe"), "", app, NewFolder(), port)
+            Assert.True(AnswerWindow("Update available"), "no update offered")
+            Assert.True(WaitFor(Function() IO.File.Exists(Path.Combine(app, "Data.txt"))), "the updater did not run")
         Finally
             KillIn(app)
             site.Kill()

@@ -49,9 +49,9 @@ Module Module1
         Return list
     End Function
 
-    ''' <summary>The icon shown on the folder search buttons.</summary>
+    ''' <summary>The icon of the program in that folder, shown on the folder search buttons.</summary>
     Public Function GetIcon(ByVal folder As String) As Icon
-        Return Icon.ExtractAssociatedIcon(Path.Combine(folder, Path.GetFileName(Application.ExecutablePath)))
+        Return Icon.ExtractAssociatedIcon(Path.Combine(folder, My.Application.Info.AssemblyName & ".exe"))
     End Function
 
     ''' <summary>One hex digit for a colour channel: 255 gives "F", 136 gives "8".</summary>
