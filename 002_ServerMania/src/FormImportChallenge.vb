@@ -77,7 +77,9 @@ Public Class FormImportChallenge
             ' get file from location
             Try
                 Dim Mapfilename As New Uri(TxtImportUrl.Text)
-                My.Computer.Network.DownloadFile(Mapfilename.AbsoluteUri, DestPath & Mapfilename.AbsolutePath, "", "", True, 60000, True, FileIO.UICancelOption.ThrowException)
+                ' Mono's runtime neither shows the progress dialog nor makes the target folder, as .NET's does.
+                Directory.CreateDirectory(Path.GetDirectoryName(DestPath & Mapfilename.AbsolutePath))
+                My.Computer.Network.DownloadFile(Mapfilename.AbsoluteUri, DestPath & Mapfilename.AbsolutePath, "", "", False, 60000, True, FileIO.UICancelOption.ThrowException)
 
                 ' add maps to server
                 If Check_AddToServer.Checked Then

@@ -256,7 +256,7 @@ Public Class FormLauncher
             ServerProcess.StartInfo.Arguments &= " /title=TMCanyon"
 
             ' Set path to ManiaPlanetServer.exe
-            ServerProcess.StartInfo.FileName = "ManiaPlanetServer.exe"
+            ServerProcess.StartInfo.FileName = IO.Path.Combine(_serv.Location, "ManiaPlanetServer.exe")
 
             ' Set status message
             LabelStatus.Text = "Status : Server off > Launching " & SelectedServer.Name & " ..."
