@@ -105,9 +105,17 @@ Module Programs
         RunBash("for p in /proc/[0-9]*; do [ ""$(readlink $p/cwd)"" = '" & workDir & "' ] && kill -9 ${p#/proc/}; done; true")
     End Sub
 
-    ''' <summary>Presses a key (Enter: a message box's default button) in the window of that title once it shows.</summary>
+    ''' <summary>Presses a key (Enter: a message box's default button) in the window of that title until it has gone.</summary>
     Public Function AnswerWindow(ByVal title As String, Optional ByVal key As String = "Return") As Boolean
-        Return WaitFor(Function() RunBash("w=$(xdotool search --name '^" & title & "$' | head -1); [ -n ""$w"" ] && xdotool windowfocus $w key --window $w " & key) = 0, 30)
+        Dim seen As Boolean = False
+        Return WaitFor(Function()
+                           If RunBash("w=$(xdotool search --name '^" & title & "$' | head -1); [ -n ""$w"" ] && xdotool windowfocus $w key --window $w " & key) = 0 Then
+                               seen = True
+                               Thread.Sleep(500)
+                               Return False
+                           End If
+                           Return seen
+                       End Function, 30)
     End Function
 
 End Module

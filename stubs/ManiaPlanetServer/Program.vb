@@ -41,9 +41,9 @@ Module Program
     Private Sub Serve(ByVal client As TcpClient)
         Using client
             Dim stream As NetworkStream = client.GetStream()
-            WriteHeader(stream)
             Dim authenticated As Boolean = False
             Try
+                WriteHeader(stream)
                 Do
                     Dim request As GbxCall = ReadMessage(stream)
                     Dim answer As String
