@@ -1,9 +1,9 @@
+' Stand-in for the EasyUpdateDll library, which no package registry serves. It reads the same
+' update feed as the current launcher and hands the download to Updater.exe.
 Imports System.Net
 Imports System.Reflection
 Imports System.Xml
 
-' Stand-in for the EasyUpdateDll library, which no package registry serves. It reads the same
-' update feed as the current launcher and hands the download to Updater.exe.
 Public Class EasyUpdate
 
     Private Function Feed(ByVal name As String) As XmlDocument

@@ -1,13 +1,13 @@
+' Stand-in for the game's dedicated server, which can't be had here. Started in a server folder
+' as the launcher starts it (/dedicated_cfg=<file in UserData\Config> ...), it reads the config
+' for the XML-RPC port and the level passwords, listens on 127.0.0.1 at that port and answers,
+' over GBXRemote 2, the methods the server manager calls, from lists it keeps in memory.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
 Imports System.Xml
 
-' Stand-in for the game's dedicated server, which can't be had here. Started in a server folder
-' as the launcher starts it (/dedicated_cfg=<file in UserData\Config> ...), it reads the config
-' for the XML-RPC port and the level passwords, listens on 127.0.0.1 at that port and answers,
-' over GBXRemote 2, the methods the server manager calls, from lists it keeps in memory.
 Module Program
 
     Private ReadOnly passwords As New Dictionary(Of String, String)

@@ -1,13 +1,12 @@
+' Stand-in for the TMXmlRpcLib library, which no package registry serves: the game server's
+' XML-RPC interface, "GBXRemote 2" over TCP. Each message is a 4-byte little-endian length, a
+' 4-byte handle and an XML-RPC methodCall or methodResponse. This module holds the message code
+' that the client here and the game server's stand-in share.
 Imports System.Globalization
 Imports System.IO
 Imports System.Security
 Imports System.Text
 Imports System.Xml
-
-' Stand-in for the TMXmlRpcLib library, which no package registry serves: the game server's
-' XML-RPC interface, "GBXRemote 2" over TCP. Each message is a 4-byte little-endian length, a
-' 4-byte handle and an XML-RPC methodCall or methodResponse. This module holds the message code
-' that the client here and the game server's stand-in share.
 
 ''' <summary>One message: a call (MethodName and Params) or an answer (Params, or a fault).</summary>
 Public Class GbxCall

@@ -1,3 +1,4 @@
+' Part of the stand-in for the TMXmlRpcLib library (see GbxRemote.vb): the client of the game server's XML-RPC port.
 Imports System.IO
 Imports System.Net.Sockets
 Imports System.Threading

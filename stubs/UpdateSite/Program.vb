@@ -1,14 +1,14 @@
+' Stand-in for the update and download sites that the programs name (updates.example,
+' downloads.example, www.servertool.example), which no machine here reaches. It serves the files
+' of a folder by the request's path, whatever host the request names, on 127.0.0.1; the programs
+' reach it as their HTTP proxy (http_proxy=http://127.0.0.1:PORT).
+' Usage: UpdateSite.exe <folder> <port>
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Text
 Imports System.Threading
 
-' Stand-in for the update and download sites that the programs name (updates.example,
-' downloads.example, www.servertool.example), which no machine here reaches. It serves the files
-' of a folder by the request's path, whatever host the request names, on 127.0.0.1; the programs
-' reach it as their HTTP proxy (http_proxy=http://127.0.0.1:PORT).
-' Usage: UpdateSite.exe <folder> <port>
 Module Program
 
     Private root As String
