@@ -109,7 +109,7 @@ Module Programs
     Public Function AnswerWindow(ByVal title As String, Optional ByVal key As String = "Return") As Boolean
         Dim seen As Boolean = False
         Return WaitFor(Function()
-                           If RunBash("w=$(xdotool search --name '^" & title & "$' | head -1); [ -n ""$w"" ] && xdotool windowfocus $w key --window $w " & key) = 0 Then
+                           If RunBash("w=$(xdotool search --onlyvisible --name '^" & title & "$' | head -1); [ -n ""$w"" ] && timeout 5 xdotool windowfocus --sync $w && xdotool key " & key) = 0 Then
                                seen = True
                                Thread.Sleep(500)
                                Return False
