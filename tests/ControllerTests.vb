@@ -67,7 +67,7 @@ Public Class ControllerTests
     <Fact>
     Public Sub AMapImportedFromAUrlIsAddedToTheServer()
         Dim siteDir As String = NewFolder()
-        WriteFiles(siteDir, "maps/Gamma.Map.Gbx", "map")
+        WriteFiles(siteDir, "maps/Gamma Ray.Map.Gbx", "map")
         Dim site As Process = Nothing
         WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", StartSite(siteDir, site))
         Try
@@ -75,12 +75,12 @@ Public Class ControllerTests
                 form.DestPath = client.Request("GetMapsDirectory", New Object() {}).Params(0).ToString.TrimEnd("\"c, "/"c)
                 form.Show()
                 form.RadioButton_FromUrl.Checked = True
-                form.TxtImportUrl.Text = "http://downloads.example/maps/Gamma.Map.Gbx"
+                form.TxtImportUrl.Text = "http://downloads.example/maps/Gamma%20Ray.Map.Gbx"
                 form.Check_AddToServer.Checked = True
                 form.CmdImport.PerformClick()
-                Assert.True(IO.File.Exists(Path.Combine(serverDir, "UserData", "Maps", "maps", "Gamma.Map.Gbx")))
+                Assert.True(IO.File.Exists(Path.Combine(serverDir, "UserData", "Maps", "Gamma Ray.Map.Gbx")))
                 Dim maps As ArrayList = client.Request("GetChallengeList", New Object() {10, 0}).Params(0)
-                Assert.Equal("maps/Gamma.Map.Gbx", maps(0)("FileName"))
+                Assert.Equal("Gamma Ray.Map.Gbx", maps(0)("FileName"))
             End Using
         Finally
             site.Kill()

@@ -53,15 +53,18 @@ Public Class ServerListTests
     <Fact>
     Public Sub AnEntryMissingElementsIsRepairedAndFallsBackToDefaults()
         Dim list As String = NewServerList()
-        IO.File.WriteAllText(list, "<server_list><server id=""4""><name>Old</name><type>Local</type><auto_login>yes</auto_login></server></server_list>")
+        IO.File.WriteAllText(list, "<server_list><server id=""4""><name>Old</name><type>Local</type><auto_login>yes</auto_login></server><server id=""5""><name>No type</name></server></server_list>")
         Dim server As New TMServer("4", list)
         Assert.Equal("Old", server.Name)
         Assert.True(server.AutoLogin)
         Assert.True(server.IsInternetServer)
+        Assert.Equal("No type", New TMServer("5", list).Name)
         Dim doc As New XmlDocument
         doc.Load(list)
         Assert.NotNull(doc.SelectSingleNode("//server[@id='4']/matchsettings_file"))
         Assert.Null(doc.SelectSingleNode("//server[@id='4']/remote_url"))
+        Assert.NotNull(doc.SelectSingleNode("//server[@id='5']/type"))
+        Assert.Equal({"server", "server"}, doc.DocumentElement.ChildNodes.Cast(Of XmlNode).Select(Function(node) node.Name))
         ' A server that is not in the list keeps its defaults.
         Assert.Equal("", New TMServer("9", list).Location)
     End Sub
@@ -81,6 +84,8 @@ Public Class ServerListTests
         loaded.Load(file)
         Assert.False(loaded.UpdateToBeta)
         Assert.True(loaded.CheckForUpdate)
+        ' A file from before a setting existed gets it empty, which reads as the setting's default.
+        Assert.True(loaded.AnnounceTrack)
     End Sub
 
     <Fact>
@@ -130,6 +135,25 @@ Public Class ServerListTests
         End Using
         Assert.Equal("$F80", server.MessageColor)
         Assert.Equal("$0F1", server.MessageColor2)
+    End Sub
+
+    <Fact>
+    Public Sub CancelLeavesTheServerAsItWas()
+        InitProgram()
+        Dim local As New TMServer
+        Using form As New FormLocalServer With {.LocalServer = local}
+            form.Show()
+            form.CheckUseWelcomeMsg.Checked = True
+            form.CmdCancel.PerformClick()
+        End Using
+        Dim remote As New TMServer
+        Using form As New FormRemoteServer With {.RemoteServer = remote}
+            form.Show()
+            form.CheckUseWelcomeMsg.Checked = True
+            form.CmdCancel.PerformClick()
+        End Using
+        Assert.False(local.UseCustomWelcomeMessage)
+        Assert.False(remote.UseCustomWelcomeMessage)
     End Sub
 
 End Class

@@ -1,4 +1,7 @@
 Imports System.IO
+Imports System.Net
+Imports System.Threading
+Imports ServerMania
 Imports Xunit
 
 Public Class UpdaterTests
@@ -43,22 +46,53 @@ Public Class UpdaterTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub TheManagerOffersANewerMainVersionAndYesStartsTheUpdater()
+    <Theory>
+    <InlineData("main", "2.1.0", "2.0.0.0")>
+    <InlineData("beta", "2.0.0", "2.0.1")>
+    Public Sub TheManagerOffersANewerVersionAndYesStartsTheUpdater(ByVal kind As String, ByVal main As String, ByVal beta As String)
         Dim app As String = Install()
+        Dim home As String = NewFolder()
         Dim siteDir As String = NewFolder()
+        WriteFiles(home, ".config/ServerMania/UserSettings.xml", "<user_settings><UpdateToBeta>True</UpdateToBeta></user_settings>")
         WriteFiles(siteDir,
-            "ServerMania/update_maniaplanet.xml", "<versions><version><type>main</type><id>2.1.0</id></version><version><type>beta</type><id>2.0.0.0</id></version></versions>",
-            "ServerMania/update.xml", "<versions><version><type>main</type><id>2.1.0</id><files><file><url>http://downloads.example/Data.txt</url><name>Data.txt</name></file></files></version></versions>",
+            "ServerMania/update_maniaplanet.xml", "<versions><version><type>main</type><id>" & main & "</id></version><version><type>beta</type><id>" & beta & "</id></version></versions>",
+            "ServerMania/update.xml", "<versions><version><type>" & kind & "</type><id>2.1.0</id><files><file><url>http://downloads.example/Data.txt</url><name>Data.txt</name></file></files></version></versions>",
             "Data.txt", "2.1.0")
         Dim site As Process = Nothing
         Dim port As Integer = StartSite(siteDir, site)
         Try
-            StartMono(Path.Combine(app, "ServerMania.exe"), "", app, NewFolder(), port)
+            StartMono(Path.Combine(app, "ServerMania.exe"), "", app, home, port)
             Assert.True(AnswerWindow("Update available"), "no update offered")
             Assert.True(WaitFor(Function() IO.File.Exists(Path.Combine(app, "Data.txt"))), "the updater did not run")
         Finally
             KillIn(app)
+            site.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheAboutWindowOffersANewerBeta()
+        InitProgram()
+        userSettings.UpdateToBeta = True
+        Dim siteDir As String = NewFolder()
+        WriteFiles(siteDir, "ServerMania/update_maniaplanet.xml", "<versions><version><type>main</type><id>2.0.0</id></version><version><type>beta</type><id>2.0.1</id></version></versions>")
+        Dim site As Process = Nothing
+        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", StartSite(siteDir, site))
+        Dim offered As Boolean
+        ' No: the updater would end this program.
+        Dim answered As New Thread(Sub()
+                                       offered = AnswerWindow("Update available", "Tab Return")
+                                       If Not offered Then AnswerWindow("")
+                                   End Sub)
+        answered.Start()
+        Try
+            Using about As New FormAbout
+                about.Show()
+                about.CmdCheckUpdate.PerformClick()
+            End Using
+            answered.Join()
+            Assert.True(offered, "no update offered")
+        Finally
             site.Kill()
         End Try
     End Sub

@@ -69,9 +69,9 @@ Public Class AboutForm
 
             Dim EasyUpdate As New EasyUpdateDll.EasyUpdate()
 
-            ' And evaluates both sides, so getVersion runs even when ToDate is true. The version
-            ' test compares strings character by character, not as numbers.
-            If Not EasyUpdate.ToDate("ServerMania") And CStr(EasyUpdate.getVersion("ServerMania")) > applicationReference.Version Then
+            ' And evaluates both sides, so getVersion runs even when ToDate is true. The versions
+            ' are compared part by part, as numbers.
+            If Not EasyUpdate.ToDate("ServerMania") And New Version(EasyUpdate.getVersion("ServerMania")) > New Version(applicationReference.Version) Then
 
                 If MessageBox.Show("New version " & EasyUpdate.getVersion("ServerMania").ToString & " is available !" & Environment.NewLine & Environment.NewLine & "Dowload new version now ?", "Update available", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
 

@@ -3,8 +3,8 @@ Imports System.Net
 
 ''' <summary>
 ''' Downloads the queued tasks one at a time, in the order they were added. The next file starts
-''' only after the previous one completes, and the form closes after the last file or after a
-''' cancel.
+''' only after the previous one completes, and the form closes after the last file, after a
+''' cancel or after a failed download.
 ''' </summary>
 Public Class FomDownloader
 
@@ -42,6 +42,9 @@ Public Class FomDownloader
             If Uri.IsWellFormedUriString(dt.fileUrl, UriKind.Absolute) Then
                 Label_FileNumber.Text = "Downloading file " & nbFile.ToString & " of " & downloadTaskList.Count.ToString
                 DownloadFile(dt.fileUrl, dt.destinationFilePath)
+            Else
+                ' A malformed address is passed over, so the next task starts.
+                client_DownloadFileCompleted(Me, New System.ComponentModel.AsyncCompletedEventArgs(Nothing, False, Nothing))
             End If
         End If
     End Sub
@@ -114,11 +117,12 @@ Public Class FomDownloader
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub client_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
-        If e.Cancelled = True Then
+        If e.Cancelled = True Or e.Error IsNot Nothing Then
             Try
                 Dim dT As New DownloadTask
-                ' The cancelled file is the current one, so its partial file is deleted. Close
-                ' sits in Finally, so the form closes even if the delete fails.
+                ' The cancelled or failed file is the current one, so its partial file is deleted.
+                ' Close sits in Finally, so the form closes even if the delete fails.
+                If e.Error IsNot Nothing Then MessageBox.Show("Dowload failed - " & e.Error.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 dT = downloadTaskList.Item(nbFile - 1)
                 File.Delete(dT.destinationFilePath)
             Catch ex As Exception
@@ -140,6 +144,8 @@ Public Class FomDownloader
                 If Uri.IsWellFormedUriString(dT.fileUrl, UriKind.Absolute) Then
                     Label_FileNumber.Text = "Downloading file " & nbFile.ToString & " of " & downloadTaskList.Count.ToString
                     DownloadFile(dT.fileUrl, dT.destinationFilePath)
+                Else
+                    client_DownloadFileCompleted(Me, New System.ComponentModel.AsyncCompletedEventArgs(Nothing, False, Nothing))
                 End If
             Else
                 Me.Close()

@@ -56,7 +56,7 @@ Public Class FormAbout
         ' Download, parse and number conversion failures all end in this Catch's message box.
         Try
             If IsConnected() = True Then
-                Dim versionBeta, versionLocal, versionMain As Integer
+                Dim versionBeta, versionLocal, versionMain As Version
 
                 Dim updaterProgram As New Process()
 
@@ -64,7 +64,7 @@ Public Class FormAbout
                 ' ApplicationReference.Location.
                 updaterProgram.StartInfo.FileName = "Updater.exe"
 
-                versionLocal = My.Application.Info.Version.ToString.Replace(".", "")
+                versionLocal = My.Application.Info.Version
 
 
                 ' Get xml file 
@@ -78,8 +78,8 @@ Public Class FormAbout
                 xmldoc.LoadXml(xml_info_update)
                 ' If the node is absent, SelectSingleNode returns Nothing, and the exception that
                 ' follows is shown by the outer Catch.
-                versionBeta = xmldoc.SelectSingleNode("versions/version[type='beta']/id").InnerText.Replace(".", "")
-                versionMain = xmldoc.SelectSingleNode("versions/version[type='main']/id").InnerText.Replace(".", "") + "0"
+                versionBeta = New Version(xmldoc.SelectSingleNode("versions/version[type='beta']/id").InnerText)
+                versionMain = New Version(xmldoc.SelectSingleNode("versions/version[type='main']/id").InnerText)
 
 
                 If versionMain > versionLocal Then

@@ -57,9 +57,9 @@ Public Class FormImportChallenge
             Try
                 For Each str As String In LocalImportList
                     Dim MapFileInfo As New FileInfo(str)
-                    ' Copy does not overwrite, so an existing target throws. Files copied before
-                    ' that stay in place, and the server is not called.
-                    File.Copy(str, DestPath & "\" & MapFileInfo.Name)
+                    ' A map already in the folder is not copied again, and is still added to the
+                    ' server.
+                    If Not File.Exists(DestPath & "\" & MapFileInfo.Name) Then File.Copy(str, DestPath & "\" & MapFileInfo.Name)
                     ImportList.Add(DestPath & "\" & MapFileInfo.Name)
                 Next
 
@@ -70,6 +70,7 @@ Public Class FormImportChallenge
 
             Catch ex As Exception
                 MessageBox.Show("Error : " & ex.Message, "Import failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return
             End Try
 
         ElseIf (RadioButton_FromUrl.Checked = True) Then
@@ -78,22 +79,24 @@ Public Class FormImportChallenge
             Try
                 Dim Mapfilename As New Uri(TxtImportUrl.Text)
                 ' Mono's runtime neither shows the progress dialog nor makes the target folder, as .NET's does.
-                Directory.CreateDirectory(Path.GetDirectoryName(DestPath & Mapfilename.AbsolutePath))
-                My.Computer.Network.DownloadFile(Mapfilename.AbsoluteUri, DestPath & Mapfilename.AbsolutePath, "", "", False, 60000, True, FileIO.UICancelOption.ThrowException)
+                Directory.CreateDirectory(DestPath)
+                ' The map is saved in DestPath under the last part of the URL's path, unescaped.
+                My.Computer.Network.DownloadFile(Mapfilename.AbsoluteUri, DestPath & "\" & Path.GetFileName(Mapfilename.LocalPath), "", "", False, 60000, True, FileIO.UICancelOption.ThrowException)
 
                 ' add maps to server
                 If Check_AddToServer.Checked Then
-                    ImportList.Add(DestPath & Mapfilename.AbsolutePath)
+                    ImportList.Add(DestPath & "\" & Path.GetFileName(Mapfilename.LocalPath))
                     AddChallengeList(ImportList)
                 End If
             Catch ex As Exception
                 MessageBox.Show("Error : " & ex.Message, "Import failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return
             End Try
 
         End If
 
-        ' This runs even after an error message, so the caller gets OK whether or not the import
-        ' succeeded.
+        ' An error message returns above and leaves the dialog open, so the caller gets OK only
+        ' when the import went through.
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

@@ -54,13 +54,13 @@ Public Class FormLauncher
             If userSettings.CheckForUpdate = True AndAlso IsConnected() Then
                 Dim UpdaterProcess As New Process
                 UpdaterProcess.StartInfo.FileName = "Updater.exe"
-                Dim m As Int32 = CInt(My.Application.Info.Version.ToString.Replace(".", ""))
+                Dim m As Version = My.Application.Info.Version
                 Dim myclient As New WebClient()
                 Dim xmlversion As String = myclient.DownloadString(New System.Uri("http://updates.example/ServerMania/update_maniaplanet.xml")).ToString
                 Dim xmldoc As New XmlDocument
                 xmldoc.LoadXml(xmlversion)
-                Dim newVersionBeta As Int32 = CInt(xmldoc.SelectSingleNode("versions/version[type='beta']/id").InnerText.Replace(".", ""))
-                Dim newVersionMain As Int32 = CInt(xmldoc.SelectSingleNode("versions/version[type='main']/id").InnerText.Replace(".", "") & "0")
+                Dim newVersionBeta As New Version(xmldoc.SelectSingleNode("versions/version[type='beta']/id").InnerText)
+                Dim newVersionMain As New Version(xmldoc.SelectSingleNode("versions/version[type='main']/id").InnerText)
                 If newVersionMain > m Then
                     If MessageBox.Show("New version " & xmldoc.SelectSingleNode("versions/version[type='main']/id").InnerText & " is available !" & Environment.NewLine & Environment.NewLine & "Dowload new version now ?", "Update available", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                         UpdaterProcess.StartInfo.Arguments = "main"
@@ -233,6 +233,13 @@ Public Class FormLauncher
                             MessageBox.Show("Config File must be located in : " & _serv.Location & "\UserData\Config", "Invalid path", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         End If
                     End If
+                    ' With the dialog cancelled or the file refused, there is no config to start with
+                    If Not File.Exists(_serv.CfgFile.FileName) Then
+                        ProgressBar.Style = ProgressBarStyle.Blocks
+                        LabelStatus.Text = "Status :"
+                        CmdStart.Enabled = True
+                        Exit Sub
+                    End If
                 Else
                     ProgressBar.Style = ProgressBarStyle.Blocks
                     LabelStatus.Text = "Status :"
@@ -273,8 +280,24 @@ Public Class FormLauncher
     End Sub
 
     Private Sub StartServerProcess()
-        ServerProcess.Start()
-        ServerProcess.WaitForInputIdle()
+        Try
+            ServerProcess.Start()
+        Catch ex As Exception
+            ' Told on the form's thread, which resets the status controls
+            Me.Invoke(New MethodInvoker(Sub()
+                                            Timer_CheckServerReady.Stop()
+                                            MessageBox.Show("Error : " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                            ProgressBar.Style = ProgressBarStyle.Blocks
+                                            LabelStatus.Text = "Status :"
+                                            CmdStart.Enabled = True
+                                        End Sub))
+            Exit Sub
+        End Try
+        Try
+            ServerProcess.WaitForInputIdle()
+        Catch ex As InvalidOperationException
+            ' A server with no message loop has no idle state to wait for
+        End Try
         SelectedServer.Process_Id = ServerProcess.Id
         SelectedServer.Save()
         Me.IsServerReady = True
@@ -291,6 +314,7 @@ Public Class FormLauncher
         Me.Hide()
         FormController.CurrentServer = SelectedServer
         FormController.ShowDialog()
+        FormController.Dispose()
         Me.Show()
 
         ' Init UI
@@ -317,7 +341,7 @@ Public Class FormLauncher
                     ServerInfo.Name = NodeList.Current.Value
                     NodeList.Current.MoveToFollowing("type", "")
                     ServerInfo.Type = NodeList.Current.Value
-                    TmpArray.Add(ServerInfo)
+                    If ServerInfo.Id <> "" Then TmpArray.Add(ServerInfo)
                 End While
             End If
 

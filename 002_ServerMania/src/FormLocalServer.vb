@@ -284,8 +284,6 @@ Public Class FormLocalServer
             Me.CmdManiaLinkMsgFileOpen.Enabled = False
         End If
 
-        LocalServer.UseCustomWelcomeMessage = Me.CheckUseWelcomeMsg.Checked
-
     End Sub
 
     Private Sub CheckAllowRemote_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckAllowRemote.CheckedChanged

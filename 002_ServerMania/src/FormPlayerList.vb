@@ -229,16 +229,16 @@ Public Class FormPlayerList
             Dim info(playerListBanned.Count - 1) As SPlayerInfoBanned
             For i As Integer = 0 To playerListBanned.Count - 1
                 ' Each entry is looked up late-bound by member name. A missing member or wrong
-                ' type throws and is caught below, so one bad entry blanks the whole list.
+                ' type throws and is passed on below, so one bad entry fails the whole list.
                 info(i).ClientName = playerListBanned(i)("ClientName").ToString
                 info(i).IPAddress = playerListBanned(i)("IPAddress").ToString
                 info(i).Login = playerListBanned(i)("Login").ToString
             Next
             Return info
         Catch
-            ' Any failure, including a missing client or a network error, returns an empty list
-            ' with no message. The dialog then looks like the list is simply empty.
-            Return New SPlayerInfoBanned() {}
+            ' Any failure, including a missing client or a network error, goes on to ShowList,
+            ' which shows it.
+            Throw
         End Try
     End Function
 
@@ -254,7 +254,7 @@ Public Class FormPlayerList
             Next
             Return info
         Catch
-            Return New SPlayerInfoBlack() {}
+            Throw
         End Try
     End Function
 
@@ -270,7 +270,7 @@ Public Class FormPlayerList
             Next
             Return info
         Catch
-            Return New SPlayerInfoBlack() {}
+            Throw
         End Try
     End Function
 
@@ -286,7 +286,7 @@ Public Class FormPlayerList
             Next
             Return info
         Catch
-            Return New SPlayerInfoBlack() {}
+            Throw
         End Try
     End Function
 

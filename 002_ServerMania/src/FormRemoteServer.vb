@@ -128,8 +128,6 @@ Public Class FormRemoteServer
             CmdManiaLinkMsgFileSearch.Enabled = False
             CmdManiaLinkMsgFileOpen.Enabled = False
         End If
-        ' The server object changes as soon as the box is toggled, before Ok is pressed.
-        RemoteServer.UseCustomWelcomeMessage = CheckUseWelcomeMsg.Checked
     End Sub
 
     Private Sub CmdManiaLinkMsgFileOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdManiaLinkMsgFileOpen.Click

@@ -229,10 +229,8 @@ Public Class PlayerListForm
             Next
             GetBanList = result
         Catch
-            ' Any failure in the request or in reading a field yields a zero-length array, so
-            ' ShowList shows an empty list instead of its error box.
-            ReDim result(-1)
-            GetBanList = result
+            ' Any failure in the request or in reading a field goes on to ShowList's error box.
+            Throw
         End Try
 
     End Function
@@ -252,8 +250,7 @@ Public Class PlayerListForm
             Next
             GetBlackList = result
         Catch
-            ReDim result(-1)
-            GetBlackList = result
+            Throw
         End Try
 
     End Function
@@ -273,8 +270,7 @@ Public Class PlayerListForm
             Next
             GetGuestList = result
         Catch
-            ReDim result(-1)
-            GetGuestList = result
+            Throw
         End Try
 
     End Function
@@ -294,8 +290,7 @@ Public Class PlayerListForm
             Next
             GetIgnoreList = result
         Catch
-            ReDim result(-1)
-            GetIgnoreList = result
+            Throw
         End Try
 
     End Function

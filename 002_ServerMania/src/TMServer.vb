@@ -317,8 +317,9 @@ Public Class TMServer
                 Else
                     refArray = remoteServerNodeList
                 End If
-                ' Go back up to the server element, so the loop below looks up its children.
-                XpathNodeIter.Current.MoveToParent()
+                ' Go back up to the server element if the type element was found, so the loop
+                ' below looks up the server's children.
+                If XpathNodeIter.Current.Name = "type" Then XpathNodeIter.Current.MoveToParent()
                 For Each node As String In refArray
                     ' A successful MoveToChild moves the navigator down, and MoveToParent undoes
                     ' that. On a miss the navigator stays on the server element, so the new

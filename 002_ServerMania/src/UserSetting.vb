@@ -131,7 +131,8 @@ Public Class UserSetting
                             End If
                         Case "AnnounceTrack"
                             If Not ((n.InnerText = "False") Or (n.InnerText = "True")) Then
-                                AnnounceTrack = False
+                                ' Like CheckForUpdate, this one falls back to its default, True.
+                                AnnounceTrack = True
                             Else
                                 AnnounceTrack = n.InnerText
                             End If
@@ -164,7 +165,7 @@ Public Class UserSetting
                             End If
                         Case "CheckForUpdate"
                             If Not ((n.InnerText = "False") Or (n.InnerText = "True")) Then
-                                ' Unlike the other settings, this one falls back to True.
+                                ' Like AnnounceTrack, this one falls back to its default, True.
                                 CheckForUpdate = True
                             Else
                                 CheckForUpdate = n.InnerText

@@ -8,8 +8,8 @@ Public Class frmImportChallenge
     Public Property XmlRpcClient As XmlRpcClient
 
     ''' <summary>
-    ''' Expected without a trailing separator; both import branches append the separator or URL path
-    ''' themselves.
+    ''' Expected without a trailing separator; both import branches append the separator and the
+    ''' file name themselves.
     ''' </summary>
     Public Property DestPath As String
 
@@ -19,9 +19,9 @@ Public Class frmImportChallenge
             Try
                 For Each Filename As String In LocalImportList
                     Dim SourceFiles As New FileInfo(Filename)
-                    ' An existing file of the same name makes this throw, which skips the
-                    ' remaining files and the server request; copies already made stay.
-                    File.Copy(Filename, DestPath + "\" + SourceFiles.Name)
+                    ' A map already in the folder is not copied again, and is still added to the
+                    ' server.
+                    If Not File.Exists(DestPath + "\" + SourceFiles.Name) Then File.Copy(Filename, DestPath + "\" + SourceFiles.Name)
                     FileNames.Add(DestPath + "\" + SourceFiles.Name)
                 Next
                 If Check_AddToServer.Checked Then
@@ -29,22 +29,24 @@ Public Class frmImportChallenge
                 End If
             Catch ex As Exception
                 MessageBox.Show("Error : " & ex.Message, "Import failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return
             End Try
             
         ElseIf RadioButton_FromUrl.Checked Then
             Try
                 Dim ImportUri As New Uri(TxtImportUrl.Text)
 
-                My.Computer.Network.DownloadFile(ImportUri.AbsoluteUri, DestPath + ImportUri.AbsolutePath, "", "", True, 60000, True, FileIO.UICancelOption.ThrowException)
+                My.Computer.Network.DownloadFile(ImportUri.AbsoluteUri, DestPath + "\" + Path.GetFileName(ImportUri.LocalPath), "", "", True, 60000, True, FileIO.UICancelOption.ThrowException)
                 If Check_AddToServer.Checked Then
-                    FileNames.Add(DestPath + ImportUri.AbsolutePath)
+                    FileNames.Add(DestPath + "\" + Path.GetFileName(ImportUri.LocalPath))
                     AddChallengeList(FileNames)
                 End If
             Catch ex As Exception
                 MessageBox.Show("Error : " & ex.Message, "Import failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return
             End Try
         End If
-        ' The dialog reports OK even after an import error.
+        ' Reached only when the import went through; an error returns above.
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

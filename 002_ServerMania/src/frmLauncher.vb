@@ -37,17 +37,20 @@ Partial Public Class frmLauncher
         'SET REGISTRY
         Try
             Dim regKey As RegistryKey
-            ' The registry write and the update check share one Try with an empty Catch, so a
-            ' failed write under LocalMachine silently skips the update check too.
-            regKey = Registry.LocalMachine.CreateSubKey("SOFTWARE\Meldavel\TmTools\ServerMania")
-            regKey.SetValue("version", applicationReference.Version)
-            regKey.Close()
+            ' A failed write under LocalMachine, as without administrator rights, is passed over,
+            ' and the update check still runs.
+            Try
+                regKey = Registry.LocalMachine.CreateSubKey("SOFTWARE\Meldavel\TmTools\ServerMania")
+                regKey.SetValue("version", applicationReference.Version)
+                regKey.Close()
+            Catch
+            End Try
             'CheckUpdate
             If IsConnected() Then
                 Dim up As New EasyUpdate()
                 ' An update is offered only when ToDate is False and the published version is
                 ' greater than the running one.
-                If up.ToDate("ServerMania") = False And up.getVersion("ServerMania") > applicationReference.Version Then
+                If up.ToDate("ServerMania") = False And New Version(up.getVersion("ServerMania")) > New Version(applicationReference.Version) Then
                     If MessageBox.Show("New version " & up.getVersion("ServerMania").ToString & " is available !" & vbNewLine & vbNewLine & "Dowload new version now ?", "Update available", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                         up.DownloadNewVersion("ServerMania")
                     End If
@@ -79,7 +82,7 @@ Partial Public Class frmLauncher
         If ComboServerList.Items.Count < 1 Then Exit Sub
 
         ' The combo index is used directly as a ServerList index, so both must hold the same
-        ' entries in the same order; entries with an empty Id are left out of the combo.
+        ' entries in the same order; entries with an empty Id are left out of both.
         Dim selId As String = ServerList(ComboServerList.SelectedIndex).Id
         SelectedServer = New TMServer(selId, applicationReference.Location & "\ServerList.xml")
 
@@ -233,6 +236,9 @@ Partial Public Class frmLauncher
 
         Catch ex As Exception
             MessageBox.Show("Error : " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ProgressBar.Style = ProgressBarStyle.Blocks
+            LabelStatus.Text = "Status :"
+            CmdStart.Enabled = True
         End Try
 
     End Sub
@@ -243,8 +249,24 @@ Partial Public Class frmLauncher
     ''' stored.
     ''' </summary>
     Private Sub StartServerProcess()
-        ServerProcess.Start()
-        ServerProcess.WaitForInputIdle()
+        Try
+            ServerProcess.Start()
+        Catch ex As Exception
+            ' Told on the form's thread, which resets the status controls.
+            Me.Invoke(New MethodInvoker(Sub()
+                                            Timer_CheckServerReady.Stop()
+                                            MessageBox.Show("Error : " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                            ProgressBar.Style = ProgressBarStyle.Blocks
+                                            LabelStatus.Text = "Status :"
+                                            CmdStart.Enabled = True
+                                        End Sub))
+            Exit Sub
+        End Try
+        Try
+            ServerProcess.WaitForInputIdle()
+        Catch ex As InvalidOperationException
+            ' A server with no message loop has no idle state to wait for.
+        End Try
         SelectedServer.Process_Id = ServerProcess.Id
         SelectedServer.Save()
         IsServerReady = True
@@ -258,6 +280,7 @@ Partial Public Class frmLauncher
             Dim frm As New FormController
             frm.CurrentServer = SelectedServer
             frm.ShowDialog()
+            frm.Dispose()
             Me.Show()
             ProgressBar.Style = ProgressBarStyle.Blocks
             LabelStatus.Text = "Status :"
@@ -286,7 +309,7 @@ Partial Public Class frmLauncher
                     For Each listItemId As XmlNode In listItem.ChildNodes
                         ' Only the first attribute is checked, and only while looping over child
                         ' nodes, so a server element with no children keeps an empty Id and is
-                        ' skipped by the callers.
+                        ' left out of the list.
                         If listItem.Attributes(0).Name = "id" Then
                             oServerList.Id = listItem.Attributes(0).Value
                         End If
@@ -298,7 +321,7 @@ Partial Public Class frmLauncher
                         End Select
                     Next listItemId
                     j += 1
-                    _serverList.Add(oServerList)
+                    If oServerList.Id <> "" Then _serverList.Add(oServerList)
                 Next listItem
             End If
         Catch ex As Exception

@@ -246,8 +246,12 @@ Public Class frmLocalServer
                         System.IO.Directory.CreateDirectory(folderDialog.SelectedPath & "\GameData\Config")
                     End If
 
-                    System.IO.File.Move(OldServerLocation & "\GameData\Config\SM_serv_" & LocalServer.Id & ".cfg", folderDialog.SelectedPath & "\GameData\Config\SM_serv_" & LocalServer.Id & ".cfg")
-                    System.IO.File.Move(OldServerLocation & "\GameData\DedicatedTrackMania.TrackMania.gbx", folderDialog.SelectedPath & "\GameData\DedicatedTrackMania.TrackMania.gbx")
+                    If System.IO.File.Exists(OldServerLocation & "\GameData\Config\SM_serv_" & LocalServer.Id & ".cfg") And Not System.IO.File.Exists(folderDialog.SelectedPath & "\GameData\Config\SM_serv_" & LocalServer.Id & ".cfg") Then
+                        System.IO.File.Move(OldServerLocation & "\GameData\Config\SM_serv_" & LocalServer.Id & ".cfg", folderDialog.SelectedPath & "\GameData\Config\SM_serv_" & LocalServer.Id & ".cfg")
+                    End If
+                    If System.IO.File.Exists(OldServerLocation & "\GameData\DedicatedTrackMania.TrackMania.gbx") And Not System.IO.File.Exists(folderDialog.SelectedPath & "\GameData\DedicatedTrackMania.TrackMania.gbx") Then
+                        System.IO.File.Move(OldServerLocation & "\GameData\DedicatedTrackMania.TrackMania.gbx", folderDialog.SelectedPath & "\GameData\DedicatedTrackMania.TrackMania.gbx")
+                    End If
                 Else
                     'Check required .gbx file presence
                     If Not (System.IO.File.Exists(folderDialog.SelectedPath() & "\GameData\DedicatedTrackMania.TrackMania.gbx")) Then
@@ -313,8 +317,6 @@ Public Class frmLocalServer
             CmdManiaLinkMsgFileSearch.Enabled = False
             CmdManiaLinkMsgFileOpen.Enabled = False
         End If
-
-        LocalServer.UseCustomWelcomeMessage = CheckUseWelcomeMsg.Checked
     End Sub
 
     Private Sub CheckAllowRemote_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckAllowRemote.CheckedChanged

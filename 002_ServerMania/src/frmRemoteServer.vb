@@ -155,9 +155,6 @@ Public Class frmRemoteServer
 
 
         End If
-
-        ' This writes to RemoteServer straight away, not only in CmdOk_Click.
-        RemoteServer.UseCustomWelcomeMessage = CheckUseWelcomeMsg.Checked
     End Sub
 
     Private Sub CmdManiaLinkMsgFileOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdManiaLinkMsgFileOpen.Click
