@@ -398,15 +398,15 @@ Public Class FormLocalServer
             Try
                 If Not IO.Directory.Exists(folderDialog.SelectedPath & "\UserData\Config") Then IO.Directory.CreateDirectory(folderDialog.SelectedPath & "\UserData\Config")
                 If Not IO.File.Exists(folderDialog.SelectedPath & "\ManiaPlanetServer.exe") Then
-                    FomDownloader.AddDownloadTask("http://downloads.example/ServerMania/data/Forever/TrackmaniaServer.exe", folderDialog.SelectedPath & "\ManiaPlanetServer.exe")
+                    FormDownloader.AddDownloadTask("http://downloads.example/ServerMania/data/Forever/TrackmaniaServer.exe", folderDialog.SelectedPath & "\ManiaPlanetServer.exe")
                 End If
                 If Not IO.File.Exists(folderDialog.SelectedPath & "\GameData\DedicatedTrackMania.TrackMania.gbx") Then
-                    FomDownloader.AddDownloadTask("http://downloads.example/ServerMania/data/Forever/DedicatedTrackMania.TrackMania.gbx", folderDialog.SelectedPath & "\GameData\DedicatedTrackMania.TrackMania.gbx")
+                    FormDownloader.AddDownloadTask("http://downloads.example/ServerMania/data/Forever/DedicatedTrackMania.TrackMania.gbx", folderDialog.SelectedPath & "\GameData\DedicatedTrackMania.TrackMania.gbx")
                 End If
                 If Not IO.File.Exists(folderDialog.SelectedPath & "\GameData\NationsList.xml") Then
-                    FomDownloader.AddDownloadTask("http://downloads.example/ServerMania/data/Forever/NationsList.xml", folderDialog.SelectedPath & "\GameData\NationsList.xml")
+                    FormDownloader.AddDownloadTask("http://downloads.example/ServerMania/data/Forever/NationsList.xml", folderDialog.SelectedPath & "\GameData\NationsList.xml")
                 End If
-                FomDownloader.ShowDialog()
+                FormDownloader.ShowDialog()
             Catch ex As Exception
                 MessageBox.Show("Dowload failed - " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try

@@ -6,7 +6,7 @@ Imports System.Net
 ''' only after the previous one completes, and the form closes after the last file, after a
 ''' cancel or after a failed download.
 ''' </summary>
-Public Class FomDownloader
+Public Class FormDownloader
 
     Private wClient As New WebClient
     ''' <summary>
