@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Math
 Public Class AboutForm
 
-    Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AboutForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.BackgroundImage = My.Resources.back_2
         ' The text starts with a blank line so the centred block sits off the label's top edge.

@@ -30,7 +30,7 @@ Public Class FormDownloader
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub frmDownloader_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub FormDownloader_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.BackgroundImage = My.Resources.back
         Me.Icon = My.Resources.TM_logo_red
         ' With an empty list nothing starts, and the form stays open until Cancel closes it.

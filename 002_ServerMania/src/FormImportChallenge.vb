@@ -105,7 +105,7 @@ Public Class FormImportChallenge
 
 #Region " Initializing "
 
-    Private Sub frmImportChallenge_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub FormImportChallenge_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.BackgroundImage = backgroundPicture
         ' Setting this fires CheckedChanged, which disables the URL box.
         RadioButton_FromLocal.Checked = True

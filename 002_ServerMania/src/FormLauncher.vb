@@ -96,7 +96,7 @@ Public Class FormLauncher
         End If
     End Sub
 
-    Private Sub frmLauncher_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub FormLauncher_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         ' Save User Settings
         userSettings.Save(applicationReference.UserSettingPath & "\UserSettings.xml")
     End Sub

@@ -17,7 +17,7 @@ Public Class FormLocalServer
         LocalServer = New TMServer
     End Sub
 
-    Private Sub frmLocalServer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub FormLocalServer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.BackgroundImage = My.Resources.back_united
         For Each MyControl As TabPage In TabControl.TabPages
             MyControl.BackgroundImage = My.Resources.back

@@ -34,7 +34,7 @@ Public Class FormLogin
     Me.Close()
   End Sub
 
-    Private Sub frmLogin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormLogin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.BackgroundImage = My.Resources.back_united
         Me.Icon = My.Resources.TM_logo_red
         Me.AcceptButton = Me.OK_Button

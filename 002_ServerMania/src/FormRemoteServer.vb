@@ -24,7 +24,7 @@ Public Class FormRemoteServer
 
     End Sub
 
-    Private Sub frmRemoteServer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormRemoteServer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.TM_logo_red
         Me.BackgroundImage = My.Resources.back_united
         For Each TxtBoxPage As TabPage In TabControl.TabPages

@@ -29,7 +29,7 @@ Public Class FormServerType
     End Sub
 #End Region
 
-    Private Sub frmServerTypeChoice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormServerType_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.TM_logo_red
         ' Local is the default; keeping one radio checked means OK always sets ServerType.
         Me.RdCmdLocalServer.Checked = True
