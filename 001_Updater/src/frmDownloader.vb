@@ -31,7 +31,7 @@ Public Class frmDownloader
         Me.BackgroundImage = My.Resources.back
         Me.Icon = My.Resources.TM_logo_blue
 
-        Dim downloadedUpdateFile As String = wClient.DownloadString(New Uri(UPDATE_URL)).ToString     ' Telecharge le XML depuis le serveur web
+        Dim downloadedUpdateFile As String = wClient.DownloadString(New Uri(UPDATE_URL))     ' Telecharge le XML depuis le serveur web
         Dim updateFile As New XmlDocument()
         updateFile.LoadXml(downloadedUpdateFile)                                    ' Le place en XMLDocument
 
@@ -90,8 +90,7 @@ Public Class frmDownloader
             Label_Title.Text = "Updating ServerMania to version " & numVersion
             If My.Application.CommandLineArgs.Item(0) = "beta" Then Label_Title.Text &= " (beta)"
 
-            Dim task As New DownloadTask
-            task = CType(downloadTaskList.Item(0), DownloadTask)
+            Dim task As DownloadTask = CType(downloadTaskList.Item(0), DownloadTask)
 
             If Uri.IsWellFormedUriString(task.fileUrl, UriKind.Absolute) Then
 
@@ -159,8 +158,7 @@ Public Class frmDownloader
             ' Verifie si il reste des telechargements
             If nbFile < downloadTaskList.Count + 1 Then
 
-                Dim task As New DownloadTask
-                task = CType(downloadTaskList.Item(nbFile - 1), DownloadTask)
+                Dim task As DownloadTask = CType(downloadTaskList.Item(nbFile - 1), DownloadTask)
 
                 If Uri.IsWellFormedUriString(task.fileUrl, UriKind.Absolute) Then
 
@@ -186,8 +184,7 @@ Public Class frmDownloader
         If Success Then
 
             Try
-                Dim task As New DownloadTask
-                For Each task In downloadTaskList
+                For Each task As DownloadTask In downloadTaskList
                     Dim destFileInfo As New System.IO.FileInfo(task.destinationFilePath)
                     If destFileInfo.Length > 0 And (task.destinationFilePath <> APPLICATION_PATH + "\Updater.exe.tmp") Then
                         System.IO.File.Delete(task.destinationFilePath.Replace(".tmp", ""))
@@ -210,8 +207,7 @@ Public Class frmDownloader
             MessageBox.Show("Update Aborted", "Update cancelled", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Try
-                Dim task As New DownloadTask
-                For Each task In downloadTaskList
+                For Each task As DownloadTask In downloadTaskList
                     System.IO.File.Delete(task.destinationFilePath)
                 Next
 

@@ -70,7 +70,7 @@ Public Class FormAbout
                 ' Get xml file 
                 Dim xml_info_update As String
                 Dim versionWebClient As New WebClient()
-                xml_info_update = versionWebClient.DownloadString(New Uri("http://www.servertool.example/ServerMania/update_maniaplanet.xml")).ToString()
+                xml_info_update = versionWebClient.DownloadString(New Uri("http://www.servertool.example/ServerMania/update_maniaplanet.xml"))
                 Dim xmldoc As New XmlDocument
                 ' Keeps the parser from fetching any DTD or external entity named in the
                 ' downloaded text.

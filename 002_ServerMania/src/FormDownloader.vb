@@ -37,8 +37,7 @@ Public Class FormDownloader
         If downloadTaskList.Count > 0 Then
             ProgressBar_FileNumber.Maximum = downloadTaskList.Count
             ProgressBar_FileNumber.Value = 0
-            Dim dt As New DownloadTask
-            dt = downloadTaskList.Item(0)
+            Dim dt As DownloadTask = downloadTaskList.Item(0)
             If Uri.IsWellFormedUriString(dt.fileUrl, UriKind.Absolute) Then
                 Label_FileNumber.Text = "Downloading file " & nbFile.ToString & " of " & downloadTaskList.Count.ToString
                 DownloadFile(dt.fileUrl, dt.destinationFilePath)
@@ -106,7 +105,7 @@ Public Class FormDownloader
     ''' <remarks></remarks>
     Private Sub client_DownloadProgressChanged(ByVal sender As Object, ByVal e As DownloadProgressChangedEventArgs)
         ' ProgressPercentage runs from 0 to 100, which matches this bar's default Maximum of 100.
-        ProgressBar_FileDownload.Value = CType(e.ProgressPercentage, Integer)
+        ProgressBar_FileDownload.Value = e.ProgressPercentage
         Label_DownloadPercent.Text = ProgressBar_FileDownload.Value.ToString & " %"
     End Sub
 
@@ -119,11 +118,10 @@ Public Class FormDownloader
     Private Sub client_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
         If e.Cancelled = True Or e.Error IsNot Nothing Then
             Try
-                Dim dT As New DownloadTask
                 ' The cancelled or failed file is the current one, so its partial file is deleted.
                 ' Close sits in Finally, so the form closes even if the delete fails.
                 If e.Error IsNot Nothing Then MessageBox.Show("Dowload failed - " & e.Error.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                dT = downloadTaskList.Item(nbFile - 1)
+                Dim dT As DownloadTask = downloadTaskList.Item(nbFile - 1)
                 File.Delete(dT.destinationFilePath)
             Catch ex As Exception
                 MessageBox.Show("Error :" & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -139,8 +137,7 @@ Public Class FormDownloader
             ' nbFile now holds the next file's number. Once it passes Count, every task has
             ' finished.
             If nbFile <= downloadTaskList.Count Then
-                Dim dT As New DownloadTask
-                dT = downloadTaskList.Item(nbFile - 1)
+                Dim dT As DownloadTask = downloadTaskList.Item(nbFile - 1)
                 If Uri.IsWellFormedUriString(dT.fileUrl, UriKind.Absolute) Then
                     Label_FileNumber.Text = "Downloading file " & nbFile.ToString & " of " & downloadTaskList.Count.ToString
                     DownloadFile(dT.fileUrl, dT.destinationFilePath)

@@ -56,7 +56,7 @@ Public Class FormLauncher
                 UpdaterProcess.StartInfo.FileName = "Updater.exe"
                 Dim m As Version = My.Application.Info.Version
                 Dim myclient As New WebClient()
-                Dim xmlversion As String = myclient.DownloadString(New System.Uri("http://updates.example/ServerMania/update_maniaplanet.xml")).ToString
+                Dim xmlversion As String = myclient.DownloadString(New System.Uri("http://updates.example/ServerMania/update_maniaplanet.xml"))
                 Dim xmldoc As New XmlDocument
                 xmldoc.LoadXml(xmlversion)
                 Dim newVersionBeta As New Version(xmldoc.SelectSingleNode("versions/version[type='beta']/id").InnerText)
@@ -127,8 +127,7 @@ Public Class FormLauncher
             If IsIPAddress(SelectedServer.RemoteUrl) Then
                 IP = SelectedServer.RemoteUrl
             Else
-                Dim IPList As New ArrayList
-                IPList = GetIPaddresses(SelectedServer.RemoteUrl)
+                Dim IPList As ArrayList = GetIPaddresses(SelectedServer.RemoteUrl)
                 If IPList.Count = 0 Then
                     IP = Nothing
                 Else

@@ -31,8 +31,7 @@ Public Class FormPlayerList
     Private Sub FormPlayerList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.BackgroundImage = My.Resources.back
         ' Mode is read once at load. Set it and XmlRpcClient before showing the form.
-        Dim s As String = Mode
-        Select Case s
+        Select Case Mode
             Case "Ban"
                 Me.Text = "Ban list"
                 Label1.Text = "Banned players :"
@@ -222,8 +221,7 @@ Public Class FormPlayerList
     Private Function GetBanList(ByVal MaxCount As Int32, ByVal FirstIndex As Int32) As SPlayerInfoBanned()
         Try
             Dim gco As GbxCall = XmlRpcClient.Request("GetBanList", New Object() {MaxCount, FirstIndex})
-            Dim playerListBanned As ArrayList = New ArrayList
-            playerListBanned = CType(gco.Params.Item(0), System.Collections.ArrayList)
+            Dim playerListBanned As ArrayList = CType(gco.Params.Item(0), ArrayList)
             ' With a count of 0 this declares info(-1), which is an empty array, so an empty
             ' server list shows no rows.
             Dim info(playerListBanned.Count - 1) As SPlayerInfoBanned
@@ -246,8 +244,7 @@ Public Class FormPlayerList
     Private Function GetBlackList(ByVal MaxCount As Int32, ByVal FirstIndex As Int32) As SPlayerInfoBlack()
         Try
             Dim gco As GbxCall = XmlRpcClient.Request("GetBlackList", New Object() {MaxCount, FirstIndex})
-            Dim playerListBlack As ArrayList = New ArrayList
-            playerListBlack = CType(gco.Params.Item(0), System.Collections.ArrayList)
+            Dim playerListBlack As ArrayList = CType(gco.Params.Item(0), ArrayList)
             Dim info(playerListBlack.Count - 1) As SPlayerInfoBlack
             For i As Integer = 0 To playerListBlack.Count - 1
                 info(i).Login = playerListBlack(i)("Login").ToString
@@ -262,8 +259,7 @@ Public Class FormPlayerList
     Private Function GetGuestList(ByVal MaxCount As Int32, ByVal FirstIndex As Int32) As SPlayerInfoBlack()
         Try
             Dim gco As GbxCall = XmlRpcClient.Request("GetGuestList", New Object() {MaxCount, FirstIndex})
-            Dim playerListBlack As ArrayList = New ArrayList
-            playerListBlack = CType(gco.Params.Item(0), System.Collections.ArrayList)
+            Dim playerListBlack As ArrayList = CType(gco.Params.Item(0), ArrayList)
             Dim info(playerListBlack.Count - 1) As SPlayerInfoBlack
             For i As Integer = 0 To playerListBlack.Count - 1
                 info(i).Login = playerListBlack(i)("Login").ToString
@@ -278,8 +274,7 @@ Public Class FormPlayerList
     Private Function GetIgnoreList(ByVal MaxCount As Int32, ByVal FirstIndex As Int32) As SPlayerInfoBlack()
         Try
             Dim gco As GbxCall = XmlRpcClient.Request("GetIgnoreList", New Object() {MaxCount, FirstIndex})
-            Dim playerListBlack As ArrayList = New ArrayList
-            playerListBlack = CType(gco.Params.Item(0), System.Collections.ArrayList)
+            Dim playerListBlack As ArrayList = CType(gco.Params.Item(0), ArrayList)
             Dim info(playerListBlack.Count - 1) As SPlayerInfoBlack
             For i As Integer = 0 To playerListBlack.Count - 1
                 info(i).Login = playerListBlack(i)("Login").ToString

@@ -212,7 +212,7 @@ Public Class PlayerListForm
     ''' </summary>
     Private Function GetBanList(ByVal MaxCount As Integer, ByVal FirstIndex As Integer) As SPlayerInfoBanned()
         Dim vGbxCall As GbxCall
-        Dim colData As New ArrayList
+        Dim colData As ArrayList
         Dim result As SPlayerInfoBanned()
         Dim index As Integer
 
@@ -237,7 +237,7 @@ Public Class PlayerListForm
 
     Private Function GetBlackList(ByVal MaxCount As Integer, ByVal FirstIndex As Integer) As SPlayerInfoBlack()
         Dim vGbxCall As GbxCall
-        Dim colData As New ArrayList
+        Dim colData As ArrayList
         Dim result As SPlayerInfoBlack()
         Dim index As Integer
 
@@ -257,7 +257,7 @@ Public Class PlayerListForm
 
     Private Function GetGuestList(ByVal MaxCount As Integer, ByVal FirstIndex As Integer) As SPlayerInfoBlack()
         Dim vGbxCall As GbxCall
-        Dim colData As New ArrayList
+        Dim colData As ArrayList
         Dim result As SPlayerInfoBlack()
         Dim index As Integer
 
@@ -277,7 +277,7 @@ Public Class PlayerListForm
 
     Private Function GetIgnoreList(ByVal MaxCount As Integer, ByVal FirstIndex As Integer) As SPlayerInfoBlack()
         Dim vGbxCall As GbxCall
-        Dim colData As New ArrayList
+        Dim colData As ArrayList
         Dim result As SPlayerInfoBlack()
         Dim index As Integer
 

@@ -299,7 +299,6 @@ Partial Public Class frmLauncher
         Dim xmlDoc As New XmlDocument()
         Dim _serverList As New ArrayList()
         Dim oServerList As TMServer
-        Dim j As Integer = 0
         Try
             If File.Exists(applicationReference.Location & "\ServerList.xml") Then
                 xmlDoc.Load(applicationReference.Location & "\ServerList.xml")
@@ -320,7 +319,6 @@ Partial Public Class frmLauncher
                                 oServerList.Type = listItemId.InnerText
                         End Select
                     Next listItemId
-                    j += 1
                     If oServerList.Id <> "" Then _serverList.Add(oServerList)
                 Next listItem
             End If
