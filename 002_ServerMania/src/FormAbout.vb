@@ -35,12 +35,12 @@ Public Class FormAbout
 
     Private Sub CmdViewReadMe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdViewReadMe.Click
 
-        If System.IO.File.Exists(ApplicationReference.Location & "\ReadMe.txt") = True Then
+        If System.IO.File.Exists(applicationReference.Location & "\ReadMe.txt") = True Then
             Try
                 Dim objProcess As New Process()
                 ' The shell opens the .txt file with whatever program is associated with that
                 ' extension.
-                objProcess.StartInfo.FileName = ApplicationReference.Location & "\ReadMe.txt"
+                objProcess.StartInfo.FileName = applicationReference.Location & "\ReadMe.txt"
                 objProcess.Start()
                 ' Close only frees this Process object, and the viewer keeps running.
                 objProcess.Close()
@@ -61,7 +61,7 @@ Public Class FormAbout
                 Dim updaterProgram As New Process()
 
                 ' This is a relative name, unlike the readme path, which is built from
-                ' ApplicationReference.Location.
+                ' applicationReference.Location.
                 updaterProgram.StartInfo.FileName = "Updater.exe"
 
                 versionLocal = My.Application.Info.Version

@@ -23,7 +23,7 @@ Public Class FormLocalServer
             MyControl.BackgroundImage = My.Resources.back
         Next
         Me.Icon = My.Resources.TM_logo_red
-        Dim temp As Icon = GetIcon(ApplicationReference.Location)
+        Dim temp As Icon = GetIcon(applicationReference.Location)
         Me.CmdServerLocationSearch.Image = temp.ToBitmap
         Me.CmdServerMatchSettingsFileSearch.Image = temp.ToBitmap
         Me.CmdManiaLinkMsgFileSearch.Image = temp.ToBitmap
