@@ -342,7 +342,7 @@ Public Class FormLocalServer
         End If
     End Sub
 
-    Private Sub Label21_Hover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelPackmask.MouseHover
+    Private Sub LabelPackmask_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelPackmask.MouseHover
         Me.ToolTip.ToolTipTitle = "Packmask Infos :"
         Me.ToolTip.ToolTipIcon = ToolTipIcon.Info
         Me.ToolTip.SetToolTip(Me.LabelPackmask, "Defines the packmask of the server." & Environment.NewLine & "Only challenges matching the packmask will be allowed on the server, so that player connecting to it know what to expect.")
