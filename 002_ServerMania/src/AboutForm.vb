@@ -75,14 +75,14 @@ Public Class AboutForm
 
                 If MessageBox.Show("New version " & EasyUpdate.getVersion("ServerMania").ToString & " is available !" & Environment.NewLine & Environment.NewLine & "Dowload new version now ?", "Update available", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
 
-                    Dim myProcess As Integer
+                    Dim windowHandle As Integer
 
                     ' Any failure here, such as ServerProcess being Nothing, is ignored, and the
                     ' download still starts.
                     Try
-                        myProcess = CInt(ServerProcess.MainWindowHandle)
-                        If IsWindowVisible(myProcess) <> 1 Then
-                            ShowWindow(myProcess, 9)
+                        windowHandle = CInt(ServerProcess.MainWindowHandle)
+                        If IsWindowVisible(windowHandle) <> 1 Then
+                            ShowWindow(windowHandle, 9)
                         End If
                     Catch
                     End Try

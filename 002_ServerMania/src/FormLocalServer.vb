@@ -23,10 +23,10 @@ Public Class FormLocalServer
             MyControl.BackgroundImage = My.Resources.back
         Next
         Me.Icon = My.Resources.TM_logo_red
-        Dim temp As Icon = GetIcon(applicationReference.Location)
-        Me.CmdServerLocationSearch.Image = temp.ToBitmap
-        Me.CmdServerMatchSettingsFileSearch.Image = temp.ToBitmap
-        Me.CmdManiaLinkMsgFileSearch.Image = temp.ToBitmap
+        Dim LocalIcon As Icon = GetIcon(applicationReference.Location)
+        Me.CmdServerLocationSearch.Image = LocalIcon.ToBitmap
+        Me.CmdServerMatchSettingsFileSearch.Image = LocalIcon.ToBitmap
+        Me.CmdManiaLinkMsgFileSearch.Image = LocalIcon.ToBitmap
         Me.InitForm()
     End Sub
 

@@ -298,28 +298,28 @@ Partial Public Class frmLauncher
 
         Dim xmlDoc As New XmlDocument()
         Dim _serverList As New ArrayList()
-        Dim oServerList As TMServer
+        Dim oServer As TMServer
         Try
             If File.Exists(applicationReference.Location & "\ServerList.xml") Then
                 xmlDoc.Load(applicationReference.Location & "\ServerList.xml")
                 Dim listItems As XmlNodeList = xmlDoc.GetElementsByTagName("server_list")
                 For Each listItem As XmlNode In listItems(0).ChildNodes
-                    oServerList = New TMServer
-                    For Each listItemId As XmlNode In listItem.ChildNodes
+                    oServer = New TMServer
+                    For Each listItemChild As XmlNode In listItem.ChildNodes
                         ' Only the first attribute is checked, and only while looping over child
                         ' nodes, so a server element with no children keeps an empty Id and is
                         ' left out of the list.
                         If listItem.Attributes(0).Name = "id" Then
-                            oServerList.Id = listItem.Attributes(0).Value
+                            oServer.Id = listItem.Attributes(0).Value
                         End If
-                        Select Case listItemId.Name
+                        Select Case listItemChild.Name
                             Case "name"
-                                oServerList.Name = listItemId.InnerText
+                                oServer.Name = listItemChild.InnerText
                             Case "type"
-                                oServerList.Type = listItemId.InnerText
+                                oServer.Type = listItemChild.InnerText
                         End Select
-                    Next listItemId
-                    If oServerList.Id <> "" Then _serverList.Add(oServerList)
+                    Next listItemChild
+                    If oServer.Id <> "" Then _serverList.Add(oServer)
                 Next listItem
             End If
         Catch ex As Exception

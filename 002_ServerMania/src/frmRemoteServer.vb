@@ -35,11 +35,11 @@ Public Class frmRemoteServer
             tab1.BackgroundImage = My.Resources.back
         Next
 
-        Dim jetIcon As Icon
+        Dim LocalIcon As Icon
 
-        jetIcon = GetIcon(applicationReference.Location)
+        LocalIcon = GetIcon(applicationReference.Location)
 
-        CmdManiaLinkMsgFileSearch.Image = jetIcon.ToBitmap()
+        CmdManiaLinkMsgFileSearch.Image = LocalIcon.ToBitmap()
 
 
         Me.TxtServerName.Text = RemoteServer.Name
